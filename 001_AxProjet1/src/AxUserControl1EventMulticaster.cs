@@ -1,0 +1,29 @@
+using System;
+using System.Runtime.InteropServices;
+using System.Windows.Forms;
+namespace AxProjet1
+{
+	/// <summary>
+	/// COM reaches this sink only through the implemented __UserControl1 interface.
+	/// </summary>
+	[ClassInterface(ClassInterfaceType.None)]
+	public class AxUserControl1EventMulticaster: Projet1.__UserControl1
+	{
+		private AxUserControl1 parent;
+		public AxUserControl1EventMulticaster(AxUserControl1 parent)
+		{
+			this.parent = parent;
+		}
+		public virtual void MouseIn()
+		{
+			System.EventArgs event_c = new System.EventArgs();
+			// Sender is the wrapper control, not this sink.
+			parent.RaiseOnMouseInEvent(parent, event_c);
+		}
+		public virtual void PictureClick()
+		{
+			System.EventArgs event_c = new System.EventArgs();
+			parent.RaiseOnPictureClick(parent, event_c);
+		}
+	}
+}

@@ -7,7 +7,7 @@ namespace AxProjet1 {
     [System.ComponentModel.DefaultEvent("MouseInEvent")]
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.Windows.Forms.AxHost.ClsidAttribute("{01581d8d-ee61-42e1-b58c-01abb08689d8}")]
-    public class AxUserControl1 : System.Windows.Forms.AxHost {
+    public class AxUserControl1 : Stubs.AxHost {
         
         /// <summary>
         /// Null until AttachInterfaces runs after the control is created, and again if that cast
@@ -17,7 +17,7 @@ namespace AxProjet1 {
         
         private AxUserControl1EventMulticaster eventMulticaster;
         
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private Stubs.AxHost.ConnectionPointCookie cookie;
         
         private System.EventHandler onMouseInEvent;
         
@@ -66,7 +66,7 @@ namespace AxProjet1 {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_PictureWidth", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             // The control reports sizes as 16-bit values, so they come back as short, not int.
-            short p0 = this.ocx.PictureWidth;
+            short p0 = this.ocx.get_PictureWidth();
             return p0;
         }
         
@@ -74,7 +74,7 @@ namespace AxProjet1 {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_PictureHeight", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.PictureHeight;
+            short p0 = this.ocx.get_PictureHeight();
             return p0;
         }
         
@@ -82,7 +82,7 @@ namespace AxProjet1 {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ShapeWidth", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.ShapeWidth;
+            short p0 = this.ocx.get_ShapeWidth();
             return p0;
         }
         
@@ -90,7 +90,7 @@ namespace AxProjet1 {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ShapeHeight", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.ShapeHeight;
+            short p0 = this.ocx.get_ShapeHeight();
             return p0;
         }
         
@@ -98,7 +98,7 @@ namespace AxProjet1 {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_TitleLeft", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.TitleLeft;
+            short p0 = this.ocx.get_TitleLeft();
             return p0;
         }
         
@@ -106,7 +106,7 @@ namespace AxProjet1 {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Title", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string p0 = this.ocx.Title;
+            string p0 = this.ocx.get_Title();
             return p0;
         }
         
@@ -114,10 +114,24 @@ namespace AxProjet1 {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Picture", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string p0 = this.ocx.Picture;
+            string p0 = this.ocx.get_Picture();
             return p0;
         }
 
+        public virtual void set_Title(ref string p0) {
+            if ((this.ocx == null)) {
+                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("set_Title", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            this.ocx.set_Title(ref p0);
+        }
+        
+        public virtual void set_Picture(ref string p0) {
+            if ((this.ocx == null)) {
+                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("set_Picture", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            this.ocx.set_Picture(ref p0);
+        }
+        
         /// <summary>
         /// Asks the control to act as if the mouse entered; whether MouseInEvent is then raised
         /// depends on the control.
@@ -152,7 +166,7 @@ namespace AxProjet1 {
         protected override void CreateSink() {
             try {
                 this.eventMulticaster = new AxUserControl1EventMulticaster(this);
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(Projet1.__UserControl1));
+                this.cookie = new Stubs.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(Projet1.__UserControl1));
             }
             catch (System.Exception) {
             }

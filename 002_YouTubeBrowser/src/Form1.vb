@@ -55,6 +55,78 @@ Public Class Form1
         DownloadPictures.Start()
        
     End Sub
+    'Downloads The Pictures To The Temp Folder And Shows Each On Its Thumbnail
+    Private Sub DownloadImagesFromHost()
+        'Wait Until The Previous Download Has Stopped
+        While DownloadingImages
+            Thread.Sleep(50)
+        End While
+        StopThread = False
+        DownloadingImages = True
+        ' Every address that IsImage accepts is a result's picture, in result order.
+        Dim Entries() As String = TestRegExp("(http://)[^ \n\r\""\<\\]+", PageContent)
+        Dim i As Integer
+        ReDim Images(19)
+        For intI As Integer = 1 To UBound(Entries)
+            If IsImage(Entries(intI)) And i < 20 Then
+                Images(i) = Entries(intI)
+                i = i + 1
+            End If
+        Next intI
+        Dim ctl As Control
+        For i = 0 To 19
+            If StopThread Or Images(i) = "" Then Exit For
+            SourceFile = Images(i)
+            DestinationFile = Application.StartupPath & "\Temp\" & i & ".jpg"
+            MyDownloads.DownloadFile(SourceFile, DestinationFile)
+            ' Picture i goes to the thumbnail whose TabIndex is i + 1, unless a new load began.
+            For Each ctl In Me.Controls
+                If TypeOf ctl Is AxProjet1.AxUserControl1 And ctl.TabIndex = i + 1 And Not StopThread Then
+                    Dim UserControl1 As AxProjet1.AxUserControl1 = ctl
+                    UserControl1.set_Picture(DestinationFile)
+                End If
+            Next ctl
+        Next i
+        DownloadingImages = False
+    End Sub
+    'Clears The Pictures Of All Thumbnails
+    Private Sub UnloadAllPictures()
+        Dim ctl As Control
+        For Each ctl In Me.Controls
+            If TypeOf ctl Is AxProjet1.AxUserControl1 Then
+                Dim UserControl1 As AxProjet1.AxUserControl1 = ctl
+                UserControl1.set_Picture("")
+            End If
+        Next ctl
+    End Sub
+    'Clears The Titles Of All Thumbnails
+    Private Sub ClearAllTitles()
+        Dim ctl As Control
+        For Each ctl In Me.Controls
+            If TypeOf ctl Is AxProjet1.AxUserControl1 Then
+                Dim UserControl1 As AxProjet1.AxUserControl1 = ctl
+                UserControl1.set_Title("")
+            End If
+        Next ctl
+    End Sub
+    'Looks for the titles
+    Private Sub GetTitles()
+        ' A title stands in the title attribute of its result's link; Mid drops the 7 characters
+        ' of title=" before it.
+        Dim Entries() As String = TestRegExp("(title="")[^""]*", PageContent)
+        ReDim Titles(19)
+        For intI As Integer = 1 To Math.Min(UBound(Entries), 20)
+            Titles(intI - 1) = Mid(Entries(intI), 8)
+        Next intI
+        ' Title i goes to the thumbnail whose TabIndex is i + 1; the ones with no result are emptied.
+        Dim ctl As Control
+        For Each ctl In Me.Controls
+            If TypeOf ctl Is AxProjet1.AxUserControl1 Then
+                Dim UserControl1 As AxProjet1.AxUserControl1 = ctl
+                UserControl1.set_Title("" & Titles(ctl.TabIndex - 1))
+            End If
+        Next ctl
+    End Sub
     'Looks for needed links
     Private Sub GetLinks()
         Dim i As Integer

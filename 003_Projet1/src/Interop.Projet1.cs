@@ -131,6 +131,26 @@ namespace Projet1
 	}
 
 	/// <summary>
+	/// Coclass interface of the control: the dual interface and the event interface under the
+	/// name that the type library gives the control.
+	/// </summary>
+	[ComImport]
+	[Guid("07092DCE-FD16-478D-A0E3-80EF91B7FF1C")]
+	[CoClass(typeof(UserControl1Class))]
+	public interface UserControl1 : _UserControl1, __UserControl1_Event
+	{
+	}
+
+	/// <summary>
+	/// Managed view of the source interface, served by __UserControl1_EventProvider.
+	/// </summary>
+	[ComVisible(false)]
+	[ComEventInterface(typeof(__UserControl1), typeof(__UserControl1_EventProvider))]
+	public interface __UserControl1_Event
+	{
+	}
+
+	/// <summary>
 	/// Extern members with InternalCall are dispatched by the runtime to the COM object, so this
 	/// class has no managed bodies and cannot be given any.
 	/// </summary>

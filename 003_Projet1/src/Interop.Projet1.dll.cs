@@ -138,3 +138,38 @@ namespace Projet1
         }
     }
 }
+namespace Projet1
+{
+    using System;
+    using System.Runtime.InteropServices;
+
+    internal sealed partial class __UserControl1_EventProvider
+    {
+        /// <summary>
+        /// Called by Dispose: unadvises every sink still attached and releases the connection
+        /// point. It does not override Object.Finalize, so the collector never runs it.
+        /// </summary>
+        private void Finalize()
+        {
+            lock (this)
+            {
+                try
+                {
+                    if (this.m_ConnectionPoint != null)
+                    {
+                        foreach (__UserControl1_SinkHelper helper in this.m_aEventSinkHelpers)
+                        {
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                        }
+                        Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                        this.m_ConnectionPoint = null;
+                        this.m_aEventSinkHelpers = null;
+                    }
+                }
+                catch (Exception)
+                {
+                }
+            }
+        }
+    }
+}

@@ -191,6 +191,8 @@ Public Class Form1
         ' With ASCII decoding, every byte above 127 reads as "?".
         Dim SR As New System.IO.StreamReader(MyClient.GetResponseStream, System.Text.Encoding.ASCII)
         PageContent = SR.ReadToEnd()
+        ' Closing the response frees its connection for the picture downloads.
+        MyClient.Close()
 
     End Sub
     'Search Button

@@ -78,7 +78,12 @@ Public Class Form1
             If StopThread Or Images(i) = "" Then Exit For
             SourceFile = Images(i)
             DestinationFile = Application.StartupPath & "\Temp\" & i & ".jpg"
-            MyDownloads.DownloadFile(SourceFile, DestinationFile)
+            Try
+                MyDownloads.DownloadFile(SourceFile, DestinationFile)
+            Catch ex As WebException
+                ' A picture that cannot be had leaves its thumbnail empty.
+                Continue For
+            End Try
             ' Picture i goes to the thumbnail whose TabIndex is i + 1, unless a new load began.
             For Each ctl In Me.Controls
                 If TypeOf ctl Is AxProjet1.AxUserControl1 And ctl.TabIndex = i + 1 And Not StopThread Then
@@ -136,8 +141,8 @@ Public Class Form1
         ' Twenty slots, one per thumbnail control (indexes 0 to 19).
         ReDim Links(19)
         ' Entries(0) is the empty slot TestRegExp always puts first, so matches start at 1. Step 2
-        ' keeps the 1st, 3rd, 5th match and so on, filling Links 0, 1, 2 in turn.
-        For intI As Short = 1 To UBound(Entries) Step 2
+        ' keeps the 1st, 3rd, 5th match and so on, filling Links 0, 1, 2 in turn up to the 40th match.
+        For intI As Short = 1 To Math.Min(UBound(Entries), 40) Step 2
             Links(i) = Entries(intI)
             i = i + 1
             Application.DoEvents()
@@ -160,16 +165,15 @@ Public Class Form1
     End Function
     'Thread Code
     Private Sub DownloadingThread_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles DownloadingThread.DoWork
-        ' Only the out-of-bounds message shows a box; any other exception ends the work with no
-        ' message.
+        ' The out-of-bounds error means no results; any other error shows its own message.
         Try
             'Download The HTML of the Page
-            GetPageContent("http://www.youtube.com/results?search_query=" & SearchWord & "&page=" & CurrentPage)
+            GetPageContent("http://www.youtube.com/results?search_query=" & Uri.EscapeDataString(SearchWord) & "&page=" & CurrentPage)
             'Download the Data needed
             LoadData()
         Catch ex As Exception 
             'Check For Error as if  no Data Avilable
-            If ex.Message = "Index was outside the bounds of the array." Then MsgBox("No Videos found for '" & SearchWord & "'")
+            If ex.Message = "Index was outside the bounds of the array." Then MsgBox("No Videos found for '" & SearchWord & "'") Else MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -188,8 +192,7 @@ Public Class Form1
         Dim MyCall As System.Net.HttpWebRequest
         MyCall = Net.HttpWebRequest.Create(Address)
         MyClient = MyCall.GetResponse
-        ' With ASCII decoding, every byte above 127 reads as "?".
-        Dim SR As New System.IO.StreamReader(MyClient.GetResponseStream, System.Text.Encoding.ASCII)
+        Dim SR As New System.IO.StreamReader(MyClient.GetResponseStream, System.Text.Encoding.UTF8)
         PageContent = SR.ReadToEnd()
         ' Closing the response frees its connection for the picture downloads.
         MyClient.Close()
@@ -347,7 +350,8 @@ Public Class Form1
     'Wehn Clicking A Picture
     Private Sub AxUserControl1_PictureClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxUserControl1.PictureClick, AxUserControl11.PictureClick, AxUserControl12.PictureClick, AxUserControl13.PictureClick, AxUserControl14.PictureClick, AxUserControl15.PictureClick, AxUserControl16.PictureClick, AxUserControl17.PictureClick, AxUserControl18.PictureClick, AxUserControl19.PictureClick, AxUserControl110.PictureClick, AxUserControl111.PictureClick, AxUserControl112.PictureClick, AxUserControl113.PictureClick, AxUserControl114.PictureClick, AxUserControl115.PictureClick, AxUserControl116.PictureClick, AxUserControl117.PictureClick, AxUserControl118.PictureClick, AxUserControl119.PictureClick
         'Open Infrom From The PIcture
-
+        ' A thumbnail that got no result has no link, and then there is nothing to play.
+        If Links Is Nothing OrElse Links(sender.TabIndex - 1) = "" Then Exit Sub
 
         Dim MyForm As New Form2
         ' TabIndex 1 to 20 on the thumbnail controls maps to Links 0 to 19. A link such as

@@ -117,6 +117,8 @@ Public Class Form1Tests
         Using Form As New Form1
             Form.Show()
             Search(Form, "cat")
+            'A Thumbnail Past The Results Opens Nothing
+            Raise(Thumbnails(Form)(Videos("cat").Length).Controls(0).Controls(0), "OnClick", EventArgs.Empty)
             Raise(Thumbnails(Form)(2).Controls(0).Controls(0), "OnClick", EventArgs.Empty)
             Using Player As Form2 = Application.OpenForms.OfType(Of Form2)().Single()
                 Dim Flash = CType(Player.Controls("AxShockwaveFlash1"), AxShockwaveFlashObjects.AxShockwaveFlash)
@@ -124,6 +126,27 @@ Public Class Form1Tests
                 Assert.Equal("http://www.youtube.com/v/" & Videos("cat")(2)(0), Flash.Movie)
                 Assert.Equal("Playing " & Flash.Movie, Flash.Text)
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MoreThanFortyWatchLinksFillTheTwentyLinksFromTheFirstOnes()
+        Using Form As New Form1
+            Form.PageContent = String.Concat(Enumerable.Range(1, 21).Select(Function(i) "<a href=""/watch?v=" & i & """><a href=""/watch?v=" & i & """>"))
+            GetType(Form1).GetMethod("GetLinks", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, Nothing)
+            Dim Links As String() = GetType(Form1).GetField("Links", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+            Assert.Equal(Enumerable.Range(1, 20).Select(Function(i) """/watch?v=" & i), Links)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APictureTheSiteCannotGiveLeavesItsThumbnailEmptyAndTheNextOneLoads()
+        Using Form As New Form1
+            Form.Show()
+            Form.PageContent = "http://www.youtube.com/missing.jpg http://www.youtube.com/vi/" & Videos("cat")(0)(0) & "/default.jpg"
+            GetType(Form1).GetMethod("DownloadImagesFromHost", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, Nothing)
+            Assert.Equal("", Thumbnails(Form)(0).get_Picture())
+            Assert.EndsWith("\Temp\1.jpg", Thumbnails(Form)(1).get_Picture())
         End Using
     End Sub
 

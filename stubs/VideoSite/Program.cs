@@ -57,7 +57,7 @@ static class Program
             {
                 var query = HttpUtility.ParseQueryString(address.Query);
                 int.TryParse(query["page"], out int page);
-                body = Encoding.ASCII.GetBytes(ResultsPage(query["search_query"] ?? "", Math.Max(page, 1)));
+                body = Encoding.UTF8.GetBytes(ResultsPage(query["search_query"] ?? "", Math.Max(page, 1)));
             }
             else if (picture.Success)
             {

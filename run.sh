@@ -12,8 +12,8 @@ until (echo > "/dev/tcp/127.0.0.1/$port") 2> /dev/null; do sleep 0.2; done
 export MONO_IOMAP=all http_proxy="http://127.0.0.1:$port"
 if [ "$1" = test ]; then
     xunit="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-    xvfb-run -a -s "-screen 0 1280x1024x24" mono "$xunit" 001_AxProjet1/tests/bin/Debug/net48/AxProjet1.Tests.dll \
-        002_YouTubeBrowser/tests/bin/Debug/net48/YouTubeBrowser.Tests.dll -noshadow
+    xvfb-run -a -s "-screen 0 1280x1024x24" mono "$xunit" AxProjet1/tests/bin/Debug/net48/AxProjet1.Tests.dll \
+        YouTubeBrowser/tests/bin/Debug/net48/YouTubeBrowser.Tests.dll -noshadow
 else
-    mono 002_YouTubeBrowser/src/bin/Debug/net48/YouTubeBrowser.exe
+    mono YouTubeBrowser/src/bin/Debug/net48/YouTubeBrowser.exe
 fi

@@ -13,10 +13,8 @@ namespace Projet1
 
         private void Init()
         {
-            IConnectionPoint ppCP = null;
-            Guid riid = new Guid(new byte[] { 80, 0xa9, 0xc9, 0xf2, 0xb2, 0x9d, 0x94, 70, 0xb6, 0xbc, 0xab, 0x6d, 0xa7, 0x2f, 0xd9, 0xb7 });
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            Guid riid = typeof(__UserControl1).GUID;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out this.m_ConnectionPoint);
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -33,11 +31,9 @@ namespace Projet1
                     this.Init();
                 }
                 __UserControl1_SinkHelper helper = new __UserControl1_SinkHelper();
-                int pdwCookie = 0;
                 // Each handler gets its own sink and Advise call, and the cookie is stored on the
                 // helper because Unadvise needs it to detach exactly that sink.
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_MouseInDelegate = eventHandler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -52,9 +48,7 @@ namespace Projet1
                     this.Init();
                 }
                 __UserControl1_SinkHelper helper = new __UserControl1_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_PictureClickDelegate = eventHandler;
                 this.m_aEventSinkHelpers.Add(helper);
             }

@@ -66,56 +66,49 @@ namespace AxProjet1 {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_PictureWidth", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             // The control reports sizes as 16-bit values, so they come back as short, not int.
-            short p0 = this.ocx.get_PictureWidth();
-            return p0;
+            return this.ocx.get_PictureWidth();
         }
         
         public virtual short get_PictureHeight() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_PictureHeight", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.get_PictureHeight();
-            return p0;
+            return this.ocx.get_PictureHeight();
         }
         
         public virtual short get_ShapeWidth() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ShapeWidth", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.get_ShapeWidth();
-            return p0;
+            return this.ocx.get_ShapeWidth();
         }
         
         public virtual short get_ShapeHeight() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ShapeHeight", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.get_ShapeHeight();
-            return p0;
+            return this.ocx.get_ShapeHeight();
         }
         
         public virtual short get_TitleLeft() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_TitleLeft", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short p0 = this.ocx.get_TitleLeft();
-            return p0;
+            return this.ocx.get_TitleLeft();
         }
         
         public virtual string get_Title() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Title", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string p0 = this.ocx.get_Title();
-            return p0;
+            return this.ocx.get_Title();
         }
         
         public virtual string get_Picture() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Picture", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string p0 = this.ocx.get_Picture();
-            return p0;
+            return this.ocx.get_Picture();
         }
 
         public virtual void set_Title(ref string p0) {

@@ -16,14 +16,12 @@ namespace AxProjet1
 		}
 		public virtual void MouseIn()
 		{
-			System.EventArgs event_c = new System.EventArgs();
 			// Sender is the wrapper control, not this sink.
-			parent.RaiseOnMouseInEvent(parent, event_c);
+			parent.RaiseOnMouseInEvent(parent, new System.EventArgs());
 		}
 		public virtual void PictureClick()
 		{
-			System.EventArgs event_c = new System.EventArgs();
-			parent.RaiseOnPictureClick(parent, event_c);
+			parent.RaiseOnPictureClick(parent, new System.EventArgs());
 		}
 	}
 }

@@ -155,7 +155,6 @@ Public Class Form1
         ' The array starts with one empty element, so the result always has length matches + 1.
         ' For example, three matches give four elements with UBound 3.
         Dim myGroups() As String = New String(0) {}
-        Dim funResult As Boolean = myRegExp.IsMatch(myString)
         myMatchCollection = myRegExp.Matches(myString)
         For Each myMatch In myMatchCollection
             ReDim Preserve myGroups(UBound(myGroups) + 1)
